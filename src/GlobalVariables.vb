@@ -89,9 +89,9 @@ Public Module GlobalVariables
     ''' Nothings as equal and compares strings by content, so assigning the same text again raises
     ''' no event.
     ''' </summary>
-    Friend Function SetIfChanged(Of T)(value as T, ByRef newValue as T) as Boolean
-        If Not(Object.Equals(value, newValue)) Then
-            newValue = value
+    Friend Function SetIfChanged(Of T)(value as T, ByRef backingField as T) as Boolean
+        If Not(Object.Equals(value, backingField)) Then
+            backingField = value
             Return True
         End If
         Return false
